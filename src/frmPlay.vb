@@ -43,7 +43,6 @@ Public Class frmPlay
             MenuItem1.Text = "Start"
             tmrTime.Enabled = False
         Else
-            With MdlMain
                 If Goals(1) > Goals(2) Then
                     TeamsArr(T1).Wins += 1
                     TeamsArr(T2).Loses += 1
@@ -52,22 +51,22 @@ Public Class frmPlay
                         ' The prize is ten times the opponent's GoodsProp, truncated, so GoodsProp
                         ' 7.5 gives 75. Upgrade points are 3 plus own goals, so a 2:1 win gives 5.
                         TeamsArr(T1).Money = TeamsArr(T1).Money + Int(TeamsArr(T2).GoodsProp * 10)
-                        .ShowAddForm(T1, 3 + Goals(1))
+                        ShowAddForm(T1, 3 + Goals(1))
                     Else
                         TeamsArr(T2).Money = TeamsArr(T2).Money + Int(TeamsArr(T1).GoodsProp * 10)
-                        .AddCPUPoints(T1, 3 + Goals(1))
+                        AddCPUPoints(T1, 3 + Goals(1))
                     End If
 
                 ElseIf Goals(1) < Goals(2) Then
                     TeamsArr(T2).Wins += 1
                     TeamsArr(T1).Loses += 1
 
-                    If T2 = .HumanTeam Then
+                    If T2 = HumanTeam Then
                         TeamsArr(T2).Money = TeamsArr(T2).Money + Int(TeamsArr(T1).GoodsProp * 10)
-                        .ShowAddForm(T2, 3 + Goals(2))
+                        ShowAddForm(T2, 3 + Goals(2))
                     Else
                         TeamsArr(T1).Money = TeamsArr(T1).Money + Int(TeamsArr(T2).GoodsProp * 10)
-                        .AddCPUPoints(T2, 3 + Goals(2))
+                        AddCPUPoints(T2, 3 + Goals(2))
                     End If
 
                 Else
@@ -79,11 +78,11 @@ Public Class frmPlay
                     TeamsArr(T1).Money = TeamsArr(T1).Money + Int(TeamsArr(T2).GoodsProp / 2 * 10)
                     TeamsArr(T2).Money = TeamsArr(T2).Money + Int(TeamsArr(T1).GoodsProp / 2 * 10)
 
-                    If T1 = .HumanTeam Then .ShowAddForm(T1, 1 + Goals(1))
-                    If T2 = .HumanTeam Then .ShowAddForm(T2, 1 + Goals(2))
+                    If T1 = HumanTeam Then ShowAddForm(T1, 1 + Goals(1))
+                    If T2 = HumanTeam Then ShowAddForm(T2, 1 + Goals(2))
 
-                    If T1 <> .HumanTeam Then .AddCPUPoints(T1, 1 + Goals(1))
-                    If T2 <> .HumanTeam Then .AddCPUPoints(T2, 1 + Goals(2))
+                    If T1 <> HumanTeam Then AddCPUPoints(T1, 1 + Goals(1))
+                    If T2 <> HumanTeam Then AddCPUPoints(T2, 1 + Goals(2))
 
                 End If
 
@@ -95,7 +94,6 @@ Public Class frmPlay
 
                 MainForm.MenuItem1.Enabled = True
 
-            End With
             Me.Close()
         End If
     End Sub
@@ -132,7 +130,6 @@ Public Class frmPlay
 
         Dim i As Integer = 0
 
-        With MdlMain
 
             Dim T1_Attack As Integer
             Dim T1_Center As Integer
@@ -151,7 +148,7 @@ Public Class frmPlay
             T1_Defend = TeamsArr(T1).pDefend_
             T2_Defend = TeamsArr(T2).pDefend_
 
-            If TeamsArr(T1).Num <> .HumanTeam Then
+            If TeamsArr(T1).Num <> HumanTeam Then
                 i = T1
             Else
                 i = T2
@@ -160,9 +157,9 @@ Public Class frmPlay
             ' The CPU side picks tactics from its GoodsProp gap to the human team. More than 5
             ' behind gives 3, more than 5 ahead gives 1, and strictly between gives 2. A gap of
             ' exactly 5 leaves the tactics unchanged.
-            If TeamsArr(i).GoodsProp - TeamsArr(.HumanTeam).GoodsProp < -5 Then TeamsArr(i).Tactics = 3
-            If TeamsArr(i).GoodsProp - TeamsArr(.HumanTeam).GoodsProp > 5 Then TeamsArr(i).Tactics = 1
-            If TeamsArr(i).GoodsProp - TeamsArr(.HumanTeam).GoodsProp > -5 And TeamsArr(i).GoodsProp - TeamsArr(.HumanTeam).GoodsProp < 5 Then _
+            If TeamsArr(i).GoodsProp - TeamsArr(HumanTeam).GoodsProp < -5 Then TeamsArr(i).Tactics = 3
+            If TeamsArr(i).GoodsProp - TeamsArr(HumanTeam).GoodsProp > 5 Then TeamsArr(i).Tactics = 1
+            If TeamsArr(i).GoodsProp - TeamsArr(HumanTeam).GoodsProp > -5 And TeamsArr(i).GoodsProp - TeamsArr(HumanTeam).GoodsProp < 5 Then _
                 TeamsArr(i).Tactics = 2
 
             ' Tactics 1, 2 and 3 add the bonus to attack, center and defence. The bonus is
@@ -183,14 +180,12 @@ Public Class frmPlay
                 IIf(TeamsArr(T2).Tactics = 3, "+" & Int((T2_Defend) / 100 * TeamsArr(T2).TacticsBonus + 1), "") & "+" & _
                 Int((T2_Defend / 100) * TeamsArr(T2).HomeBonusCount + 1) & ")"
 
-        End With
     End Sub
 
     Private Sub frmPlay_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Any exception ends the load silently and skips every later step, such as the stats
         ' labels.
         Try
-            With MdlMain
                 LoadBack(Me, My.Resources.Resource1.play)
 
                 StartMatch(I_, J_)
@@ -201,31 +196,27 @@ Public Class frmPlay
 
                 TeamsArr(T2).HomeBonus = True
                 ShowPointsStat()
-                If .NotShowTactic = False Then
+                If NotShowTactic = False Then
                     Dim NewFrm As New frmTactics
                     NewFrm.Show()
                 End If
-            End With
         Catch ex As Exception
         End Try
     End Sub
     Private Sub StartGame()
-        With MdlMain
             Attack = TeamsArr(T1).pAttack + TeamsArr(T2).pAttack
             Center = TeamsArr(T1).pCenter + TeamsArr(T2).pCenter
 
             Keeper(2) = TeamsArr(T1).pAttack + TeamsArr(T2).pDefend + TeamsArr(T2).pKeeper + TeamsArr(T2).Speed
             Keeper(1) = TeamsArr(T2).pAttack + TeamsArr(T1).pDefend + TeamsArr(T1).pKeeper + TeamsArr(T1).Speed
-        End With
     End Sub
     Private Sub Play()
 
-        With MdlMain
             ' IsGoal holds the next tick's event. 0 rolls a fresh event, -11/-12 is the attack
             ' phase after T1/T2 won midfield, -1/-2 is a shot by T1/T2, and -21 marks a goal
             ' message.
             If IsGoal = 0 Then
-                TempRnd = .RndNum(1, 6)
+                TempRnd = RndNum(1, 6)
                 MessLabel.ForeColor = Color.Black
             Else
                 TempRnd = IsGoal
@@ -275,7 +266,7 @@ Public Class frmPlay
                 Else
                     sAdd(TeamsArr(T2).TeamName & " " & LogArray(4, 3))
                     GamePause(-3)
-                    TempRnd = .RndNum(1, 90)
+                    TempRnd = RndNum(1, 90)
                 End If
             ElseIf TempRnd = -1 Then
                 IsGoal = 0
@@ -335,12 +326,10 @@ Public Class frmPlay
                 IsGoal = 0
             End If
 
-        End With
     End Sub
 
     Private Function WinAttack() As Integer
-        With MdlMain
-            TempRnd = .RndNum(0, Attack)
+            TempRnd = RndNum(0, Attack)
 
             If TempRnd <= TeamsArr(T1).pAttack Then
                 WinAttack = 1
@@ -349,7 +338,6 @@ Public Class frmPlay
                 WinAttack = 2
                 GamePause(-(TeamsArr(T2).pAttack + 1))
             End If
-        End With
     End Function
     ''' <summary>
     ''' Team is the defending side's Keeper index (1 or 2), and the shooter is the other team.
@@ -363,15 +351,13 @@ Public Class frmPlay
             TT = T1
         End If
 
-        With MdlMain
             ' The shooter's pAttack is set against Keeper(Team) plus pAttack plus 2. With Keeper
             ' 40 and pAttack 10 the roll runs 0 to 52 and scores at 10 or below.
-            TempRnd = .RndNum(0, Keeper(Team) + TeamsArr(TT).pAttack + 2)
+            TempRnd = RndNum(0, Keeper(Team) + TeamsArr(TT).pAttack + 2)
 
             If TempRnd <= TeamsArr(TT).pAttack Then
                 WinGoal = True
             End If
-        End With
 
     End Function
     ''' <summary>
@@ -410,10 +396,9 @@ Public Class frmPlay
     End Sub
 
     Private Function WinCenter() As Integer
-        With MdlMain
             ' T1 wins when the roll is at most its pCenter. With 30 against 20 the roll runs 0 to
             ' 50 and T1 takes 0 to 30. The push here adds to the caller's own push.
-            TempRnd = .RndNum(0, Center)
+            TempRnd = RndNum(0, Center)
 
             If TempRnd <= TeamsArr(T1).pCenter Then
                 WinCenter = 1
@@ -422,7 +407,6 @@ Public Class frmPlay
                 WinCenter = 2
                 GamePause(-(TeamsArr(T2).pCenter + 1))
             End If
-        End With
 
     End Function
     ''' <summary>
@@ -439,17 +423,13 @@ Public Class frmPlay
         Dim s As String = ""
         If TeamNum <> 0 Then s = TeamsArr(TeamNum).TeamName
 
-        With MdlMain
-            TempRnd = .RndNum(0, 10)
-        End With
+            TempRnd = RndNum(0, 10)
 
         sAdd(s & " " & LogArray(0, TempRnd))
     End Sub
 
     Private Sub GoalMessage()
-        With MdlMain
-            TempRnd = .RndNum(0, 10)
-        End With
+            TempRnd = RndNum(0, 10)
 
         sAdd(LogArray(1, TempRnd))
         IsGoal = -21
@@ -460,9 +440,7 @@ Public Class frmPlay
         Dim s As String = ""
         If TeamNum <> 0 Then s = TeamsArr(TeamNum).TeamName
 
-        With MdlMain
-            TempRnd = .RndNum(0, 10)
-        End With
+            TempRnd = RndNum(0, 10)
 
         sAdd(s & " " & LogArray(2, TempRnd))
         IsGoal = -21
@@ -474,9 +452,7 @@ Public Class frmPlay
         Dim s As String = ""
         If TeamNum <> 0 Then s = TeamsArr(TeamNum).TeamName
 
-        With MdlMain
-            TempRnd = .RndNum(0, 10)
-        End With
+            TempRnd = RndNum(0, 10)
 
         sAdd(s & " " & LogArray(3, TempRnd))
 
@@ -495,11 +471,9 @@ Public Class frmPlay
             t = T2
         End If
 
-        With MdlMain
-            .TeamToShow = t
+            TeamToShow = t
             Dim NewFrm As New frmAddPoints
             NewFrm.Show()
-        End With
 
     End Sub
 End Class

@@ -77,16 +77,13 @@ Module MdlMain
         frm.Show()
     End Sub
     Public Function RndNum(ByVal lNum As Double, ByVal uNum As Double) As Double
-        ' The result spans lNum to uNum + 1. RndNum(1, 4) gives Int(5 * Rnd() + 1), which is 1 to
-        ' 5.
-        uNum += 1
+        ' The result spans lNum to uNum. RndNum(1, 4) gives Int(4 * Rnd() + 1), which is 1 to 4.
         Randomize()
         Return Int((uNum - lNum + 1) * Rnd() + lNum)
     End Function
     Public Sub AddCPUPoints(ByVal Team As Integer, ByVal Points As Integer)
         Dim i, num As Integer
-        ' The 2500 guard covers the dearest purchase, so Money never drops below zero here. A roll
-        ' of 5 buys nothing.
+        ' The 2500 guard covers the dearest purchase, so Money never drops below zero here.
         If TeamsArr(Team).Money >= 2500 Then
             Select Case CInt(RndNum(1, 4))
                 Case 1
@@ -104,7 +101,6 @@ Module MdlMain
             End Select
         End If
         For i = 1 To Points
-            ' This can return 7, which raises no attribute.
             num = RndNum(1, 6)
             Select Case num
                 Case 1
@@ -138,14 +134,14 @@ Module MdlMain
         Dim p2 As Int32 = TeamsArr(T2).pAttack + TeamsArr(T2).pDefend + TeamsArr(T2).pCenter + TeamsArr(T2).pKeeper + 2
         Dim Rnd_ As Int32
         For i = 1 To 90
-            ' With p1 = 10 and p2 = 20, the roll is 1 to 451. T1 scores on 1 to 10 and T2 on 20 to
-            ' 30. Overlapping values go to T1.
+            ' With p1 = 10 and p2 = 20, the roll is 1 to 450. T1 scores on 1 to 10 and T2 on 11 to
+            ' 30.
             Rnd_ = RndNum(1, (p1 + p2) * 15)
             If Rnd_ <= p1 Then
                 t1g += 1
                 ' nGoalsOut counts goals conceded, and nGoalsIn (below) counts goals scored.
                 TeamsArr(T2).nGoalsOut += 1
-            ElseIf Rnd_ >= p2 And Rnd_ <= p1 + p2 Then
+            ElseIf Rnd_ > p1 And Rnd_ <= p1 + p2 Then
                 t2g += 1
                 TeamsArr(T1).nGoalsOut += 1
             End If

@@ -138,18 +138,18 @@ Partial Public Class frmMain
         ' Once all TeamCounter pairings are played, the counters rewind and the next round starts.
         ' When MC passes TeamCounter the stage ends.
         If MscCount = TeamCounter Then MscTeam = 1 : I_ = 1 : MscCount = 0 : MC = MC + 1
-        If MC = TeamCounter + 1 Then SortTeamsArr()
+        If MC = TeamCounter + 1 Then UpdateScr() : SortTeamsArr()
         ' Saving is enabled only here, between rounds. It is disabled while a human match is open.
         UpdateScr() : AddBonus() : Me.Text = "Status table: " & CStr(MC - 1) & " lap" : mnuSave.Enabled = True
     End Sub
     ''' <summary>
-    ''' Places 2 to 6 earn 7 - place points (5, 4, 3, 2, 1), and first place earns none here.
+    ''' Places 1 to 6 earn 7 - place points (6, 5, 4, 3, 2, 1).
     ''' Shorter tables stop at their last row. Column 3 holds the team Num.
     ''' </summary>
     Private Sub AddBonus()
         Dim count, nTeamInd, nAddBon, ntr, I2 As Integer
         If ListView1.Items.Count < 6 Then count = ListView1.Items.Count Else count = 6
-        For I2 = 2 To count
+        For I2 = 1 To count
             If ListView1.Items(I2 - 1).SubItems(3).Text = HumanTeam Then
                 MsgBox("You have " + CStr(I2) + " place in table and get bonus: " + CStr(7 - I2) + " points", MsgBoxStyle.Information)
                 ShowAddForm(HumanTeam, 7 - I2)

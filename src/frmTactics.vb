@@ -23,7 +23,6 @@ Public Class frmTactics
         ' Tactics 1 to 3 maps to index 0 to 2, following the order of the items above. Setting the
         ' index raises SelectedIndexChanged, which writes Tactics back and redraws the picture.
         cmbTactics.SelectedIndex = TeamsArr(HumanTeam).Tactics - 1
-        cmbTactics.SelectedItem = TeamsArr(HumanTeam).Tactics - 1
         ChangePic()
     End Sub
 

@@ -41,6 +41,17 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Sub LoadGameWithoutASaveEndsTheGame()
+        StartNewGame(1)
+        File.Delete("wc_save.game")
+        Dim login As New frmLogIn
+        login.Show()
+        CloseNextMessageBox()
+        login.MenuItem2.PerformClick()
+        Assert.False(MainForm.Visible)
+    End Sub
+
+    <Fact>
     Sub AboutShowsTheVersion()
         StartNewGame(1).MenuItem3.PerformClick()
         Assert.Equal(vInfo, OpenForm(Of frmAbout).Text)

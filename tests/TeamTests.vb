@@ -1,5 +1,14 @@
 Public Class TeamTests
     <Fact>
+    Sub EnterOnATableRowShowsThatTeam()
+        Dim main = StartNewGame(4)
+        PressEnter(main.ListView1, 0)
+        Dim team As Integer = main.ListView1.Items(0).SubItems(3).Text
+        Assert.Equal(team, TeamToShow)
+        Assert.Equal(TeamsArr(team).TeamName, OpenForm(Of frmAddPoints).Text)
+    End Sub
+
+    <Fact>
     Sub SpendingPointsRaisesTheChosenParameterUntilNoneAreLeft()
         StartNewGame(4)
         ShowAddForm(HumanTeam, 2)

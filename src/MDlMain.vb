@@ -71,7 +71,7 @@ Module MdlMain
         frm.Controls.Add(back)
     End Sub
     Public Sub ShowAddForm(ByVal T As Int32, Optional ByVal Points As Int32 = 1)
-        AddPointsCount = Points
+        AddPointsCount += Points
         TeamToShow = T
         Dim frm As New frmAddPoints
         frm.Show()

@@ -38,12 +38,15 @@ Module Helpers
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(list, {New KeyEventArgs(Keys.Enter)})
     End Sub
 
-    ' Closes the next message box once it shows, from a Forms timer.
-    Sub CloseNextMessageBox()
+    ' Closes the next count message boxes as they show, from a Forms timer.
+    Sub CloseNextMessageBox(Optional ByVal count As Integer = 1)
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms
-                                   If f.GetType().Name.Contains("MessageBox") Then t.Stop() : f.Close() : Exit For
+                                   If f.GetType().Name.Contains("MessageBox") Then
+                                       count -= 1 : If count = 0 Then t.Stop()
+                                       f.Close() : Exit For
+                                   End If
                                Next
                            End Sub
         t.Start()

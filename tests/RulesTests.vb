@@ -40,4 +40,16 @@ Public Class RulesTests
         Assert.True(ParamSum(TeamsArr(first)) - before(first - 1) >= 6)
         Assert.Equal(before(seventh - 1), ParamSum(TeamsArr(seventh)))
     End Sub
+
+    <Fact>
+    Sub RoundBonusesAddToThePointsNotYetSpent()
+        Dim main = StartNewGame(26)
+        main.MenuItem1.PerformClick() : PlayMatch(MainPlay)
+        main.MenuItem1.PerformClick() : PlayMatch(MainPlay)
+        ' First place pays 6, and a sure training roll 1 to 9 more, on top of 3 unspent points.
+        TeamsArr(26).Wins = 30 : TeamsArr(26).pTraining = 100 : AddPointsCount = 3
+        CloseNextMessageBox(2)
+        main.MenuItem1.PerformClick()
+        Assert.InRange(AddPointsCount, 3 + 6 + 1, 3 + 6 + 9)
+    End Sub
 End Class

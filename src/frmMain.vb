@@ -138,7 +138,7 @@ Partial Public Class frmMain
         ' Once all TeamCounter pairings are played, the counters rewind and the next round starts.
         ' When MC passes TeamCounter the stage ends.
         If MscCount = TeamCounter Then MscTeam = 1 : I_ = 1 : MscCount = 0 : MC = MC + 1
-        If MC = TeamCounter + 1 Then UpdateScr() : SortTeamsArr()
+        If MC = TeamCounter + 1 Then UpdateScr() : SortTeamsArr() : If IsDisposed Then Exit Sub
         ' Saving is enabled only here, between rounds. It is disabled while a human match is open.
         UpdateScr() : AddBonus() : Me.Text = "Status table: " & CStr(MC - 1) & " lap" : mnuSave.Enabled = True
     End Sub
@@ -192,7 +192,7 @@ Partial Public Class frmMain
                 ElseIf TeamsArr(A).points < TeamsArr(B).points And B = HumanTeam Then
                     Dim MyFrmAbout As New frmAbout() : MyFrmAbout.Show() : LoadBack(MyFrmAbout, My.Resources.Resource1.winner) : MenuItem1.Enabled = False
                 Else
-                    MsgBox("You lose this game." & Chr(13) & "Try to load last save or play new game", MsgBoxStyle.Exclamation, "Information") : Application.Exit()
+                    MsgBox("You lose this game." & Chr(13) & "Try to load last save or play new game", MsgBoxStyle.Exclamation, "Information") : Application.Exit() : Exit Sub
                 End If
         End Select
         ' Keeps the top TeamCounter rows of the current table and renumbers them 1 to TeamCounter,

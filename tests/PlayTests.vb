@@ -103,4 +103,17 @@ Public Class PlayTests
         Assert.NotNull(OpenForm(Of frmAbout))
         Assert.False(main.MenuItem1.Enabled)
     End Sub
+
+    <Fact>
+    Sub FinalLostByTheHumanEndsTheGameAtTheMessage()
+        Dim main = StartNewGame(1)
+        TeamCounter = 2 : Lige = 5
+        main.MenuItem1.PerformClick() : PlayMatch(MainPlay)
+        main.MenuItem1.PerformClick() : PlayMatch(MainPlay)
+        TeamsArr(1).Wins = 0 : TeamsArr(1).Draws = 0 : TeamsArr(2).Wins = 2 : TeamsArr(2).Draws = 0
+        CloseNextMessageBox()
+        main.MenuItem1.PerformClick()
+        Assert.Null(OpenForm(Of frmAddPoints))
+        Assert.True(main.IsDisposed)
+    End Sub
 End Class

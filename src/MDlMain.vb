@@ -14,13 +14,14 @@ Module MdlMain
     Public Sub setPaths()
 
         Dim path As String
-        ' If the string holds no backslash, LastIndexOf returns -1, baseDirectory becomes empty
-        ' and the branch below applies.
-        path = System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase
-        baseDirectory = path.Substring(0, path.LastIndexOf("\") + 1)
-        Teamtxtpath = baseDirectory + "\teams.txt"
-        SavePath = baseDirectory + "\wc_save.game"
-        LogPath = baseDirectory + "\logtext.txt"
+        ' The code base is a file URI, so its local path is taken. baseDirectory keeps the
+        ' program's folder with its trailing separator. If the path holds no separator,
+        ' LastIndexOf returns -1, baseDirectory becomes empty and the branch below applies.
+        path = New Uri(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase).LocalPath
+        baseDirectory = path.Substring(0, path.LastIndexOf(System.IO.Path.DirectorySeparatorChar) + 1)
+        Teamtxtpath = baseDirectory + "teams.txt"
+        SavePath = baseDirectory + "wc_save.game"
+        LogPath = baseDirectory + "logtext.txt"
 
         ' With an empty base, the paths become bare file names resolved against the current
         ' directory.
@@ -78,7 +79,7 @@ Module MdlMain
     End Sub
     Public Function RndNum(ByVal lNum As Double, ByVal uNum As Double) As Double
         ' The result spans lNum to uNum. RndNum(1, 4) gives Int(4 * Rnd() + 1), which is 1 to 4.
-        Randomize()
+        ' The generator is seeded once, at the start in frmLogIn.
         Return Int((uNum - lNum + 1) * Rnd() + lNum)
     End Function
     Public Sub AddCPUPoints(ByVal Team As Integer, ByVal Points As Integer)
@@ -120,15 +121,15 @@ Module MdlMain
     End Sub
     Public Sub PlayCpuMatch(ByVal T1 As Integer, ByVal T2 As Integer)
         Dim t1g, t2g, i As Integer
-        ' A difference of exactly 5 or -5 matches none of these, so Tactics keeps its previous
-        ' value.
+        ' More than 5 behind gives defence (3), more than 5 ahead gives attack (1), and anything
+        ' from -5 to 5 gives center (2).
         If TeamsArr(T1).GoodsProp - TeamsArr(T2).GoodsProp < -5 Then TeamsArr(T1).Tactics = 3
-        If TeamsArr(T1).GoodsProp - TeamsArr(T2).GoodsProp > +5 Then TeamsArr(T1).Tactics = 0
-        If TeamsArr(T1).GoodsProp - TeamsArr(T2).GoodsProp > -5 And TeamsArr(T1).GoodsProp - TeamsArr(T2).GoodsProp < +5 Then TeamsArr(T1).Tactics = 2
+        If TeamsArr(T1).GoodsProp - TeamsArr(T2).GoodsProp > +5 Then TeamsArr(T1).Tactics = 1
+        If TeamsArr(T1).GoodsProp - TeamsArr(T2).GoodsProp >= -5 And TeamsArr(T1).GoodsProp - TeamsArr(T2).GoodsProp <= +5 Then TeamsArr(T1).Tactics = 2
 
         If TeamsArr(T2).GoodsProp - TeamsArr(T1).GoodsProp < -5 Then TeamsArr(T2).Tactics = 3
-        If TeamsArr(T2).GoodsProp - TeamsArr(T1).GoodsProp > +5 Then TeamsArr(T2).Tactics = 0
-        If TeamsArr(T2).GoodsProp - TeamsArr(T1).GoodsProp > -5 And TeamsArr(T2).GoodsProp - TeamsArr(T1).GoodsProp < +5 Then TeamsArr(T2).Tactics = 2
+        If TeamsArr(T2).GoodsProp - TeamsArr(T1).GoodsProp > +5 Then TeamsArr(T2).Tactics = 1
+        If TeamsArr(T2).GoodsProp - TeamsArr(T1).GoodsProp >= -5 And TeamsArr(T2).GoodsProp - TeamsArr(T1).GoodsProp <= +5 Then TeamsArr(T2).Tactics = 2
 
         Dim p1 As Int32 = TeamsArr(T1).pAttack + TeamsArr(T1).pDefend + TeamsArr(T1).pCenter + TeamsArr(T1).pKeeper + 1
         Dim p2 As Int32 = TeamsArr(T2).pAttack + TeamsArr(T2).pDefend + TeamsArr(T2).pCenter + TeamsArr(T2).pKeeper + 2

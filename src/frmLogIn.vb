@@ -17,6 +17,7 @@ Public Class frmLogIn
     Private Sub frmLogIn_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         RunForm = Me
         setPaths()
+        Randomize()
         Dim SR As New System.IO.StreamReader(Teamtxtpath)
         For i As Integer = 1 To TeamCounter
             cmbTeams.Items.Add(SR.ReadLine())

@@ -45,9 +45,8 @@ Partial Public Class frmMain
     Public Sub LoadState()
         Try
             Dim SW As New System.IO.StreamReader(SavePath) : Dim i As Integer
-            skillProgress.Maximum = TeamCounter
-            ' TeamCounter is read first because it bounds the team loop.
-            TeamCounter = CInt(SW.ReadLine()) : HumanTeam = CInt(SW.ReadLine())
+            ' TeamCounter is read first because it bounds the team loop and the progress bar.
+            TeamCounter = CInt(SW.ReadLine()) : skillProgress.Maximum = TeamCounter : HumanTeam = CInt(SW.ReadLine())
             MC = CInt(SW.ReadLine()) : Lige = CInt(SW.ReadLine())
             For i = 1 To TeamCounter
                 TeamsArr(i).pAttack = CInt(SW.ReadLine()) : TeamsArr(i).pCenter = CInt(SW.ReadLine())

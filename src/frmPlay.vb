@@ -53,7 +53,7 @@ Public Class frmPlay
                         TeamsArr(T1).Money = TeamsArr(T1).Money + Int(TeamsArr(T2).GoodsProp * 10)
                         ShowAddForm(T1, 3 + Goals(1))
                     Else
-                        TeamsArr(T2).Money = TeamsArr(T2).Money + Int(TeamsArr(T1).GoodsProp * 10)
+                        TeamsArr(T1).Money = TeamsArr(T1).Money + Int(TeamsArr(T2).GoodsProp * 10)
                         AddCPUPoints(T1, 3 + Goals(1))
                     End If
 
@@ -65,7 +65,7 @@ Public Class frmPlay
                         TeamsArr(T2).Money = TeamsArr(T2).Money + Int(TeamsArr(T1).GoodsProp * 10)
                         ShowAddForm(T2, 3 + Goals(2))
                     Else
-                        TeamsArr(T1).Money = TeamsArr(T1).Money + Int(TeamsArr(T2).GoodsProp * 10)
+                        TeamsArr(T2).Money = TeamsArr(T2).Money + Int(TeamsArr(T1).GoodsProp * 10)
                         AddCPUPoints(T2, 3 + Goals(2))
                     End If
 
@@ -155,11 +155,10 @@ Public Class frmPlay
             End If
 
             ' The CPU side picks tactics from its GoodsProp gap to the human team. More than 5
-            ' behind gives 3, more than 5 ahead gives 1, and strictly between gives 2. A gap of
-            ' exactly 5 leaves the tactics unchanged.
+            ' behind gives 3, more than 5 ahead gives 1, and anything from -5 to 5 gives 2.
             If TeamsArr(i).GoodsProp - TeamsArr(HumanTeam).GoodsProp < -5 Then TeamsArr(i).Tactics = 3
             If TeamsArr(i).GoodsProp - TeamsArr(HumanTeam).GoodsProp > 5 Then TeamsArr(i).Tactics = 1
-            If TeamsArr(i).GoodsProp - TeamsArr(HumanTeam).GoodsProp > -5 And TeamsArr(i).GoodsProp - TeamsArr(HumanTeam).GoodsProp < 5 Then _
+            If TeamsArr(i).GoodsProp - TeamsArr(HumanTeam).GoodsProp >= -5 And TeamsArr(i).GoodsProp - TeamsArr(HumanTeam).GoodsProp <= 5 Then _
                 TeamsArr(i).Tactics = 2
 
             ' Tactics 1, 2 and 3 add the bonus to attack, center and defence. The bonus is

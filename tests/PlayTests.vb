@@ -42,6 +42,25 @@ Public Class PlayTests
     End Sub
 
     <Fact>
+    Sub CpuWinnerOfAMatchTakesThePrize()
+        ' Team 1 plays pairing 1 as the first side, and team 26 plays pairing 25 as the second.
+        For Each human In {1, 26}
+            Dim cpu As Integer, before As Double
+            ' The strong CPU side wins almost always; a rare goalless draw is played again.
+            Do
+                StartNewGame(human).MenuItem1.PerformClick()
+                cpu = If(I_ = human, J_, I_)
+                TeamsArr(cpu).pAttack_ = 100 : TeamsArr(cpu).pCenter_ = 100 : TeamsArr(cpu).pDefend_ = 100 : TeamsArr(cpu).pKeeper = 100
+                TeamsArr(human).pTraining = 30 : TeamsArr(human).Money = 0
+                before = TeamsArr(cpu).Money
+                PlayMatch(MainPlay)
+            Loop Until TeamsArr(human).Loses = 1
+            Assert.Equal(0, TeamsArr(human).Money)
+            Assert.True(TeamsArr(cpu).Money > before)
+        Next
+    End Sub
+
+    <Fact>
     Sub TacticsFormKeepsTheTacticAndSetsTheChosenOne()
         Dim main = StartNewGame(26)
         TeamsArr(26).Tactics = 3

@@ -18,7 +18,7 @@ Public Class frmPlay
     Dim Attack, Center As Integer
     Dim Keeper(2) As Integer
     Dim AllTime As Integer
-    Dim IsGoal As Integer
+    Dim NextEvent As Integer
     Dim RedCount1 As Integer
     Dim RedCount2 As Integer
     Dim EOM As Integer ' end of match ;)
@@ -47,7 +47,7 @@ Public Class frmPlay
                     TeamsArr(T1).Wins += 1
                     TeamsArr(T2).Loses += 1
 
-                    If T1 = MdlMain.HumanTeam Then
+                    If T1 = HumanTeam Then
                         ' The prize is ten times the opponent's GoodsProp, truncated, so GoodsProp
                         ' 7.5 gives 75. Upgrade points are 3 plus own goals, so a 2:1 win gives 5.
                         TeamsArr(T1).Money = TeamsArr(T1).Money + Int(TeamsArr(T2).GoodsProp * 10)
@@ -211,93 +211,93 @@ Public Class frmPlay
     End Sub
     Private Sub Play()
 
-            ' IsGoal holds the next tick's event. 0 rolls a fresh event, -11/-12 is the attack
+            ' NextEvent holds the next tick's event. 0 rolls a fresh event, -11/-12 is the attack
             ' phase after T1/T2 won midfield, -1/-2 is a shot by T1/T2, and -21 marks a goal
             ' message.
-            If IsGoal = 0 Then
+            If NextEvent = 0 Then
                 TempRnd = RndNum(1, 6)
                 MessLabel.ForeColor = Color.Black
             Else
-                TempRnd = IsGoal
+                TempRnd = NextEvent
             End If
 
             If TempRnd = 2 Then
                 If WinCenter() = 1 Then
-                    GamePause(TeamsArr(T1).pCenter)
+                    PushProgress(TeamsArr(T1).pCenter)
                     AttackMessage(T1)
-                    ' This must follow AttackMessage, which sets IsGoal to -21. Overwriting it
+                    ' This must follow AttackMessage, which sets NextEvent to -21. Overwriting it
                     ' makes the next tick run T1's attack phase.
-                    IsGoal = -11
+                    NextEvent = -11
                 Else
-                    GamePause(-TeamsArr(T2).pCenter)
+                    PushProgress(-TeamsArr(T2).pCenter)
                     AttackMessage(T2)
-                    IsGoal = -12
+                    NextEvent = -12
                 End If
 
             ElseIf TempRnd = 3 Then
                 If gameProgress.Value > 50 Then
                     sAdd(TeamsArr(T1).TeamName & " " & LogArray(4, 0))
-                    GamePause(3)
+                    PushProgress(3)
                 Else
                     sAdd(TeamsArr(T2).TeamName & " " & LogArray(4, 0))
-                    GamePause(-3)
+                    PushProgress(-3)
                 End If
             ElseIf TempRnd = 4 Then
                 If gameProgress.Value < 50 Then
                     sAdd(TeamsArr(T1).TeamName & " " & LogArray(4, 1))
-                    GamePause(3)
+                    PushProgress(3)
                 Else
                     sAdd(TeamsArr(T2).TeamName & " " & LogArray(4, 1))
-                    GamePause(-3)
+                    PushProgress(-3)
                 End If
             ElseIf TempRnd = 5 Then
                 If gameProgress.Value < 50 Then
                     sAdd(TeamsArr(T1).TeamName & " " & LogArray(4, 2))
-                    GamePause(3)
+                    PushProgress(3)
                 Else
                     sAdd(TeamsArr(T2).TeamName & " " & LogArray(4, 2))
-                    GamePause(-3)
+                    PushProgress(-3)
                 End If
             ElseIf TempRnd = 6 Then
                 If gameProgress.Value > 50 Then
                     sAdd(TeamsArr(T1).TeamName & " " & LogArray(4, 3))
-                    GamePause(3)
+                    PushProgress(3)
                 Else
                     sAdd(TeamsArr(T2).TeamName & " " & LogArray(4, 3))
-                    GamePause(-3)
+                    PushProgress(-3)
                     TempRnd = RndNum(1, 90)
                 End If
             ElseIf TempRnd = -1 Then
-                IsGoal = 0
+                NextEvent = 0
                 If WinGoal(2) Then
-                    GamePause(TeamsArr(T2).pKeeper)
+                    PushProgress(TeamsArr(T2).pKeeper)
                     GoalMessage()
                     AddGoal(1)
                 Else
                     MissMessage()
                 End If
             ElseIf TempRnd = -2 Then
-                IsGoal = 0
+                NextEvent = 0
                 If WinGoal(1) Then
                     GoalMessage()
-                    GamePause(-TeamsArr(T1).pKeeper)
+                    PushProgress(-TeamsArr(T1).pKeeper)
                     AddGoal(2)
                 Else
                     MissMessage()
                 End If
             ElseIf TempRnd = -11 Then
-                IsGoal = 0
+                NextEvent = 0
                 If WinAttack() = 1 Then
                     ShootMessage(T1)
-                    GamePause(TeamsArr(T1).pAttack)
-                    IsGoal = -1
+                    PushProgress(TeamsArr(T1).pAttack)
+                    NextEvent = -1
                 End If
             ElseIf TempRnd = -12 Then
-                IsGoal = 0
+                NextEvent = 0
                 If WinAttack() = 2 Then
                     ShootMessage(T2)
-                    GamePause(-TeamsArr(T2).pAttack)
-                    IsGoal = -2
+                    PushProgress(-TeamsArr(T2).pAttack)
+                    NextEvent = -2
                 End If
             End If
 
@@ -312,7 +312,7 @@ Public Class frmPlay
 
 
             ' A pending attack or shot makes the next tick 2 seconds long instead of 1.
-            If IsGoal <> 0 Then
+            If NextEvent <> 0 Then
                 tmrTime.Interval = 2000
             Else
                 tmrTime.Interval = 1000
@@ -320,9 +320,9 @@ Public Class frmPlay
 
             ' -21 is still set here only after a goal, since the attack path overwrites it. The
             ' goal gets a 3-second tick, and the next tick rolls a fresh event.
-            If IsGoal = -21 Then
+            If NextEvent = -21 Then
                 tmrTime.Interval = 3000
-                IsGoal = 0
+                NextEvent = 0
             End If
 
     End Sub
@@ -332,10 +332,10 @@ Public Class frmPlay
 
             If TempRnd <= TeamsArr(T1).pAttack Then
                 WinAttack = 1
-                GamePause(TeamsArr(T1).pAttack + 1)
+                PushProgress(TeamsArr(T1).pAttack + 1)
             Else
                 WinAttack = 2
-                GamePause(-(TeamsArr(T2).pAttack + 1))
+                PushProgress(-(TeamsArr(T2).pAttack + 1))
             End If
     End Function
     ''' <summary>
@@ -401,10 +401,10 @@ Public Class frmPlay
 
             If TempRnd <= TeamsArr(T1).pCenter Then
                 WinCenter = 1
-                GamePause(TeamsArr(T1).pCenter + 1)
+                PushProgress(TeamsArr(T1).pCenter + 1)
             Else
                 WinCenter = 2
-                GamePause(-(TeamsArr(T2).pCenter + 1))
+                PushProgress(-(TeamsArr(T2).pCenter + 1))
             End If
 
     End Function
@@ -412,7 +412,7 @@ Public Class frmPlay
     ''' The bar runs 0 to 200 and starts at 100. Positive n credits T1 and negative n credits T2. A
     ''' step past either end makes ProgressBar throw, which is swallowed, so the bar stays put.
     ''' </summary>
-    Private Sub GamePause(Optional ByVal n As Integer = 0)
+    Private Sub PushProgress(Optional ByVal n As Integer = 0)
         Try
             gameProgress.Value = gameProgress.Value + n
         Catch ex As Exception
@@ -431,7 +431,7 @@ Public Class frmPlay
             TempRnd = RndNum(0, 10)
 
         sAdd(LogArray(1, TempRnd))
-        IsGoal = -21
+        NextEvent = -21
 
     End Sub
 
@@ -442,7 +442,7 @@ Public Class frmPlay
             TempRnd = RndNum(0, 10)
 
         sAdd(s & " " & LogArray(2, TempRnd))
-        IsGoal = -21
+        NextEvent = -21
     End Sub
 
     Private Sub ShootMessage(Optional ByVal TeamNum As Integer = 0)
@@ -464,7 +464,7 @@ Public Class frmPlay
 
     Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
         Dim t As Integer
-        If TeamsArr(T1).Num <> MdlMain.HumanTeam Then
+        If TeamsArr(T1).Num <> HumanTeam Then
             t = T1
         Else
             t = T2

@@ -63,7 +63,7 @@ Public Class frmBonus
         Dim i As Integer
         Try
             ' With no focused item this throws, and the Catch ignores the key.
-            i = Int(lstMain.FocusedItem.Index)
+            i = lstMain.FocusedItem.Index
             If e.KeyCode = Keys.Enter Then
                 ' An item is bought only if the balance covers its full price. Otherwise the key
                 ' does nothing.

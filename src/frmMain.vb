@@ -69,12 +69,12 @@ Partial Public Class frmMain
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Dim SR As New System.IO.StreamReader(Teamtxtpath) : Dim i2, i As Integer
-            Dim AllTeam As String : Dim TeamsAr(TeamCounter) As String : Dim ATeam As Team
+            Dim TeamNames(TeamCounter) As String : Dim ATeam As Team
             skillProgress.Maximum = TeamCounter
             ' Teamtxtpath must hold at least TeamCounter lines with one name each. Team i gets Num
             ' i and flag i.
-            For i = 1 To TeamCounter : AllTeam = SR.ReadLine() : TeamsAr(i) = AllTeam : skillProgress.Value = i : Next : SR.Close()
-            For i2 = 1 To TeamCounter : ATeam = New Team() : ATeam.TeamName = TeamsAr(i2) : ATeam.Num = i2
+            For i = 1 To TeamCounter : TeamNames(i) = SR.ReadLine() : skillProgress.Value = i : Next : SR.Close()
+            For i2 = 1 To TeamCounter : ATeam = New Team() : ATeam.TeamName = TeamNames(i2) : ATeam.Num = i2
                 ATeam.FlagN = i2 : TeamsArr(i2) = ATeam : skillProgress.Value = i2 : Next
             LoadLog() : skillProgress.Maximum = 200 : skillProgress.Value = 0
             UpdateScr() : MainForm = Me
@@ -82,8 +82,8 @@ Partial Public Class frmMain
     End Sub
 
     Public Sub UpdateScr()
-        Dim i, n, TeamIndex, MaxNum, TeamPosCounter As Integer : TeamPosCounter = 1 : ListView1.Items.Clear()
-        MaxNum = 1
+        Dim i, n, TeamIndex, HumanRow, TeamPosCounter As Integer : TeamPosCounter = 1 : ListView1.Items.Clear()
+        HumanRow = 1
         For i = 1 To TeamCounter : TeamsArr(i).dublicating() : Next
         ' Value rises to TeamCounter + 1, so the maximum must cover it.
         skillProgress.Maximum = TeamCounter + 1
@@ -105,13 +105,13 @@ Partial Public Class frmMain
                 MyList.SubItems.Add(CStr(TeamsArr(TeamIndex).Num)) : ListView1.Items.Add(MyList)
                 ' This is the zero-based row of the human team. For 3rd place TeamPosCounter is 4,
                 ' which gives Items(2).
-                If TeamsArr(TeamIndex).Num = HumanTeam Then MaxNum = TeamPosCounter - 2
+                If TeamsArr(TeamIndex).Num = HumanTeam Then HumanRow = TeamPosCounter - 2
                 skillProgress.Value = TeamPosCounter
                 If TeamsArr(TeamIndex).DPoints = -1 Then Stop
                 TeamsArr(TeamIndex).DPoints = -1
             End If
         End While
-        ListView1.Items(MaxNum).Selected = True : ListView1.Items(MaxNum).Focused = True
+        ListView1.Items(HumanRow).Selected = True : ListView1.Items(HumanRow).Focused = True
         skillProgress.Maximum = 200 : skillProgress.Value = 0
     End Sub
     ''' <summary>
